@@ -73,7 +73,7 @@ Public Class frmHotKeyMain
         g_objHotKeyShow = False
     End Sub
 
-    Private Sub frmHotKeyMain_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub frmHotKeyMain_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove, Panel1.MouseMove
         If e.Button = MouseButtons.Left Then
             ' Releasing capture and then posting a caption hit makes Windows start a title-bar
             ' drag. This lets the bar be moved by dragging its body. Without the release, the form
@@ -236,6 +236,8 @@ Public Class frmHotKeyMain
 
     Private Sub picUPIcon1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         picUPIcon1.Click, picUPIcon2.Click
+        ' Tag 0 runs key 8 (Up) and Tag 1 runs key 9 (Down), the tooltip slots of the two icons.
+        AccessKey(128, 8 + CInt(CType(sender, PictureBox).Tag), WinStartType.E_NORMAL)
     End Sub
 
     Private Sub picLRIcon1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _

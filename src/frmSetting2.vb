@@ -70,7 +70,7 @@ Public Class frmSetting2
         KeyCodeList(4).value = &H1B : KeyCodeList(4).name = "ESC"
         KeyCodeList(5).value = &H21 : KeyCodeList(5).name = "PageUp"
         KeyCodeList(6).value = &H22 : KeyCodeList(6).name = "PageDown"
-        KeyCodeList(7).value = &H28 : KeyCodeList(7).name = "NumLock"
+        KeyCodeList(7).value = &H90 : KeyCodeList(7).name = "NumLock"
         KeyCodeList(8).value = &H2D : KeyCodeList(8).name = "Insert"
         KeyCodeList(9).value = &H2E : KeyCodeList(9).name = "Delete"
         KeyCodeList(10).value = &H70 : KeyCodeList(10).name = "F1"

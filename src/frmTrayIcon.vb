@@ -164,6 +164,10 @@ Public Class frmTrayIcon
 
     Private Sub frmTrayIcon_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         UnhookKeyboard()
+        ' Under Mono the program hangs at its end if a tray icon is still shown when the form's
+        ' components are disposed, so both are hidden first.
+        ni_HotKey.Visible = False
+        ni_Rotation.Visible = False
     End Sub
 
     Private Sub mnuInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInfo.Click

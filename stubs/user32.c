@@ -4,12 +4,15 @@
  * and RegisterWindowMessage gives each name its own id from 0xC000 up. The low-level keyboard
  * hook gets its key events from the file or FIFO that QUICKKEY_PAD names, a line each:
  * "<virtual-key code> down" or "<virtual-key code> up". */
+#include <fcntl.h>
+#include <poll.h>
 #include <pthread.h>
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
 #include <sys/stat.h>
 #include <time.h>
+#include <unistd.h>
 
 typedef struct { int vkCode, scanCode, flags, time; void *dwExtraInfo; } KBDLLHOOKSTRUCT;
 typedef void *(*HOOKPROC)(int nCode, void *wParam, void *lParam);
@@ -55,28 +58,47 @@ void keybd_event(unsigned char vk, unsigned char scan, int flags, void *extraInf
     fprintf(stderr, "user32: keybd_event vk=0x%02X %s\n", vk, (flags & 2) ? "up" : "down");
 }
 
-/* Reads the pad's lines and hands each to the hook procedure while the hook is set. A FIFO is
- * opened for reading and writing, so that it stays open between writers. */
+/* Reads the pad's lines and hands each to the hook procedure, until the end of a file or until
+ * the hook is removed. A FIFO is opened for reading and writing, so that it stays open between
+ * writers. */
+static int wake[2] = {-1, -1};
+
 static void *read_pad(void *path) {
     struct stat st;
-    char line[64], state[16];
-    int vk;
-    FILE *pad;
-    if (stat(path, &st) != 0 || (pad = fopen(path, S_ISFIFO(st.st_mode) ? "r+" : "r")) == NULL) {
+    char buf[256], state[16];
+    size_t len = 0;
+    ssize_t got;
+    int vk, fd;
+    if (stat(path, &st) != 0 || (fd = open(path, S_ISFIFO(st.st_mode) ? O_RDWR : O_RDONLY)) < 0) {
         fprintf(stderr, "user32: cannot read QUICKKEY_PAD %s\n", (char *)path);
         return NULL;
     }
-    while (fgets(line, sizeof line, pad) != NULL) {
-        HOOKPROC proc = hook_proc;
-        KBDLLHOOKSTRUCT key = {0};
-        if (sscanf(line, "%d %15s", &vk, state) != 2 || proc == NULL)
-            continue;
-        key.vkCode = vk;
-        key.flags = strcmp(state, "up") == 0 ? LLKHF_UP : 0;
-        key.time = (int)time(NULL);
-        proc(0, (void *)(long)(key.flags ? WM_KEYUP : WM_KEYDOWN), &key);
+    for (;;) {
+        struct pollfd fds[2] = {{fd, POLLIN, 0}, {wake[0], POLLIN, 0}};
+        char *end;
+        if (poll(fds, 2, -1) < 0 || fds[1].revents != 0 || hook_proc == NULL)
+            break;
+        if ((got = read(fd, buf + len, sizeof buf - 1 - len)) <= 0)
+            break;
+        len += got;
+        buf[len] = '\0';
+        while ((end = strchr(buf, '\n')) != NULL) {
+            HOOKPROC proc = hook_proc;
+            KBDLLHOOKSTRUCT key = {0};
+            *end = '\0';
+            if (proc != NULL && sscanf(buf, "%d %15s", &vk, state) == 2) {
+                key.vkCode = vk;
+                key.flags = strcmp(state, "up") == 0 ? LLKHF_UP : 0;
+                key.time = (int)time(NULL);
+                proc(0, (void *)(long)(key.flags ? WM_KEYUP : WM_KEYDOWN), &key);
+            }
+            len -= end + 1 - buf;
+            memmove(buf, end + 1, len + 1);
+        }
+        if (len == sizeof buf - 1)
+            len = 0;
     }
-    fclose(pad);
+    close(fd);
     return NULL;
 }
 
@@ -85,14 +107,17 @@ void *SetWindowsHookExA(int idHook, HOOKPROC proc, void *hMod, int threadId) {
     char *pad = getenv("QUICKKEY_PAD");
     fprintf(stderr, "user32: SetWindowsHookEx id=%d pad=%s\n", idHook, pad ? pad : "(none)");
     hook_proc = proc;
-    if (pad != NULL && *pad != '\0' && pthread_create(&reader, NULL, read_pad, pad) == 0)
+    if (pad != NULL && *pad != '\0' && pipe(wake) == 0 && pthread_create(&reader, NULL, read_pad, pad) == 0)
         pthread_detach(reader);
     return (void *)&hook_proc;
 }
 
+/* Ends the reader too: the program's runtime waits for it before the program ends. */
 int UnhookWindowsHookEx(void *hook) {
     fprintf(stderr, "user32: UnhookWindowsHookEx\n");
     hook_proc = NULL;
+    if (wake[1] >= 0)
+        write(wake[1], "", 1);
     return 1;
 }
 
