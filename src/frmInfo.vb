@@ -6,6 +6,7 @@ Public Class frmInfo
     End Sub
 
     Private Sub frmInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        lblInfo.Text = Application.ProductName & vbCrLf & "Version " & GetType(frmInfo).Assembly.GetName().Version.ToString()
+        Dim Program As Reflection.AssemblyName = GetType(frmInfo).Assembly.GetName()
+        lblInfo.Text = Program.Name & vbCrLf & "Version " & Program.Version.ToString()
     End Sub
 End Class
