@@ -137,8 +137,10 @@ Public Class frmTrayIcon
     End Sub
 
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
-        ' Closing raises frmTrayIcon_Closing, which removes the keyboard hook.
-        Me.Close()
+        ' Closing raises frmTrayIcon_Closing, which removes the keyboard hook. The close is posted,
+        ' as Windows posts a menu's command, so the tray icon's click that opened the menu is
+        ' handled first; Mono handles that click after the menu.
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
     End Sub
 
     Private Sub ni_HotKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ni_HotKey.Click

@@ -1,5 +1,14 @@
 Public Class PanelTests
     <Fact>
+    Public Sub ExitClosesTheTrayForm()
+        Using New RunningTray()
+            ClickTray("mnuExit_Click")
+            Application.DoEvents()
+            Assert.True(g_TrayIcon.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PanelIconsRunTheirSlots()
         TestFolder()
         Using New RunningTray()

@@ -22,7 +22,7 @@ Public Class RunningTray
     Public Sub Dispose() Implements IDisposable.Dispose
         If g_objHotKeyShow Then g_objHotKeyMain.Close()
         If g_objRotateShow Then g_objRotateMain.Close()
-        g_TrayIcon.Close()
+        If Not g_TrayIcon.IsDisposed Then g_TrayIcon.Close()
     End Sub
 End Class
 
