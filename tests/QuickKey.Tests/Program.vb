@@ -64,7 +64,7 @@ Public Module Program
     End Function
 
     ''' <summary>
-    ''' A click on a control or, with handler, on one of the tray form's icons.
+    ''' A click on a control; ClickTray runs the tray form's handler of that name.
     ''' </summary>
     Public Sub Click(ByVal control As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {EventArgs.Empty})
