@@ -130,10 +130,8 @@ Public Class frmSetting2
     End Sub
 
     Private Sub cmdBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse.Click
-        ' The dialog result is not checked, so on Cancel the path becomes the dialog's current
-        ' FileName.
-        diaOpen.ShowDialog()
-        txtAppPath.Text = diaOpen.FileName
+        ' On Cancel the typed path stays.
+        If diaOpen.ShowDialog() = DialogResult.OK Then txtAppPath.Text = diaOpen.FileName
     End Sub
 
     Private Sub radLayer1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
@@ -199,13 +197,16 @@ Public Class frmSetting2
 
         If tmpKeySet.KeyType <> 0 Then
             ' KeyType 1 maps to "Execute Application" (index 0) and 2 maps to "Virtual Key" (index
-            ' 1). KeyType 0 leaves whatever type was already showing.
+            ' 1). KeyType 0 shows no type.
             cboType.SelectedIndex = tmpKeySet.KeyType - 1
+        Else
+            cboType.SelectedIndex = -1
         End If
 
         Dim i As Integer
         ' There is no early exit, so if several entries share a value, the last match is selected.
-        ' With no match, the previous selection stays.
+        ' With no match, no virtual key is selected.
+        cboVKey.SelectedIndex = -1
         For i = 0 To MAX_VIRTUAL_KEY
             If tmpKeySet.KeyValue = KeyCodeList(i).value Then
                 cboVKey.SelectedIndex = i

@@ -271,13 +271,11 @@ Public Class frmSettingNew
     End Sub
 
     Private Sub cmdBrowse1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse1.Click
-        diaOpen.ShowDialog()
-        txtAppPath1.Text = diaOpen.FileName
+        If diaOpen.ShowDialog() = DialogResult.OK Then txtAppPath1.Text = diaOpen.FileName
     End Sub
 
     Private Sub cmdBrowse2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse2.Click
-        diaOpen.ShowDialog()
-        txtAppPath2.Text = diaOpen.FileName
+        If diaOpen.ShowDialog() = DialogResult.OK Then txtAppPath2.Text = diaOpen.FileName
     End Sub
 
     Private Sub frmSettingNew_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
