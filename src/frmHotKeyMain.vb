@@ -68,6 +68,7 @@ Public Class frmHotKeyMain
     Private Sub frmHotKeyMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Shows the tray icon again so the utility stays reachable after the bar closes.
         g_TrayIcon.ni_HotKey.Visible = True
+        m_TrayIcon.Dispose()
         m_TrayIcon = Nothing
         Me.Dispose()
         g_objHotKeyShow = False
@@ -218,6 +219,7 @@ Public Class frmHotKeyMain
                 ' that case the state stays at 1.
                 If strPlayPath = vbNullString Then
                     g_iRSAction = 1
+                    g_PlayPath.Close()
                     AccessKey(128, 6, WinStartType.E_NORMAL)
                 Else
                     g_iRSAction = 0

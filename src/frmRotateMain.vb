@@ -53,6 +53,7 @@ Public Class frmRotateMain
     Private Sub picInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picInfo.Click
         Dim frmICfg As New frmInfo
         frmICfg.ShowDialog()
+        frmICfg.Dispose()
         frmICfg = Nothing
     End Sub
 End Class

@@ -133,6 +133,7 @@ Public Class frmTrayIcon
         Dim Config As New frmSetting2
         ' ShowDialog is modal, so the tray menu stays blocked until the settings form closes.
         Config.ShowDialog()
+        Config.Dispose()
         Config = Nothing
     End Sub
 
@@ -175,6 +176,7 @@ Public Class frmTrayIcon
     Private Sub mnuInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInfo.Click
         Dim frmICfg As New frmInfo
         frmICfg.ShowDialog()
+        frmICfg.Dispose()
         frmICfg = Nothing
     End Sub
 End Class
