@@ -10,8 +10,7 @@ Module modS3Display
     ''''''''''''''''''
     Private Const S3DSP_ORIENT_NORMAL As Integer = 0
     ''' <summary>
-    ''' The driver orientation codes are not angles, and the case labels in Rotate repeat these
-    ''' numbers, so any change here must be made there too.
+    ''' The driver orientation codes are not angles.
     ''' </summary>
     Private Const S3DSP_ORIENT_ROTATE180 As Integer = 3
     Private Const S3DSP_ORIENT_ROTATE90 As Integer = 16
@@ -55,48 +54,48 @@ Module modS3Display
     Public Sub Rotate(ByVal Dir As Integer)
         Result = S3Dsp_GetOrientationState(OrientationState)
         If Not Result Then
-            MsgBox("Can not Get Orientation State!!", S3DSP_ORIENT_ROTATE90, Nothing)
+            MsgBox("Can not Get Orientation State!!", MsgBoxStyle.Critical, Nothing)
             Exit Sub
         End If
 
         ' A Dir other than 1, 2 or 3, or a state outside the four codes, leaves the orientation
         ' unchanged.
         Select Case Dir
-            Case 1 'Clock Rotation
+            Case ROTATE_CLOCK
                 ' Clockwise steps through 0, 19, 3, 16 and back to 0.
                 Select Case OrientationState
-                    Case 0  'Normal
+                    Case S3DSP_ORIENT_NORMAL
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_ROTATE270)
-                    Case 19  'Rotate270
+                    Case S3DSP_ORIENT_ROTATE270
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_ROTATE180)
-                    Case 3  '180
+                    Case S3DSP_ORIENT_ROTATE180
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_ROTATE90)
-                    Case 16  ' 90
+                    Case S3DSP_ORIENT_ROTATE90
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_NORMAL)
                 End Select
 
-            Case 2 'Anti Clock Rotation
+            Case ROTATE_CCLOCK
                 ' Anticlockwise runs the same cycle backwards: 0, 16, 3, 19, 0.
                 Select Case OrientationState
-                    Case 0  'Normal
+                    Case S3DSP_ORIENT_NORMAL
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_ROTATE90)
-                    Case 16  'Rotate90
+                    Case S3DSP_ORIENT_ROTATE90
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_ROTATE180)
-                    Case 3  '180
+                    Case S3DSP_ORIENT_ROTATE180
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_ROTATE270)
-                    Case 19  ' 270
+                    Case S3DSP_ORIENT_ROTATE270
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_NORMAL)
                 End Select
-            Case 3
+            Case ROTATE_MIRROR
                 ' Two steps at once, so 0 and 3 swap, as do 16 and 19.
                 Select Case OrientationState
-                    Case 0  'Normal
+                    Case S3DSP_ORIENT_NORMAL
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_ROTATE180)
-                    Case 16  'Rotate90
+                    Case S3DSP_ORIENT_ROTATE90
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_ROTATE270)
-                    Case 3  '180
+                    Case S3DSP_ORIENT_ROTATE180
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_NORMAL)
-                    Case 19  ' 270
+                    Case S3DSP_ORIENT_ROTATE270
                         Result = S3Dsp_SetOrientationState(S3DSP_ORIENT_ROTATE90)
                 End Select
         End Select
