@@ -9,7 +9,7 @@ Public Class frmHotKeyMain
     Private Declare Function ReleaseCapture Lib "user32.dll" () As Int32
 
     Private m_TrayIcon As Icon
-    Private WWU_PID As IntPtr
+    Private WWU_hWnd As IntPtr
 
     Public Sub New()
         MyBase.New()
@@ -47,7 +47,7 @@ Public Class frmHotKeyMain
         myToolTip.SetToolTip(picLRIcon2, g_KeySet.m_KeySet(g_KeySet.m_CurrentLayer, 10).Description)
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHotKeyMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         g_objHotKeyShow = True
         m_TrayIcon = New Icon(GetPath & "\images\Tr.ico")
         Me.Icon = m_TrayIcon
@@ -56,10 +56,6 @@ Public Class frmHotKeyMain
         WifiOpen = True
         ChangelayerIcon()
 
-        Try
-        Catch ex As Exception
-
-        End Try
         ' Sits the bar on the bottom edge of the primary screen's working area.
         Top = Screen.PrimaryScreen.WorkingArea.Height - Height
     End Sub
@@ -80,7 +76,7 @@ Public Class frmHotKeyMain
             ' drag. This lets the bar be moved by dragging its body. Without the release, the form
             ' keeps the mouse capture.
             Call ReleaseCapture()
-            Dim aa As Long = SendMessage(Me.Handle.ToInt32, WM_NCLBUTTONDOWN, HTCAPTION, 0)
+            SendMessage(Me.Handle.ToInt32, WM_NCLBUTTONDOWN, HTCAPTION, 0)
         End If
     End Sub
 
@@ -129,17 +125,17 @@ Public Class frmHotKeyMain
             ' Cycles the icon sets 1 → 2 → 3 → 1, then redraws the icons and tooltips for the new
             ' set.
             g_KeySet.m_CurrentLayer += 1
-            If g_KeySet.m_CurrentLayer > 3 Then
+            If g_KeySet.m_CurrentLayer > clsKetSet.MAX_LAYER Then
                 g_KeySet.m_CurrentLayer = 1
             End If
             ChangelayerIcon()
         Else
             If CInt(po.Tag) = 2 Then
                 If g_KeySet.m_CurrentLayer = 1 Then
-                    WWU_PID = FindWindow(vbNullString, "Winbond Wireless Utility")
-                    If WWU_PID.ToInt32 = 0 Then
+                    WWU_hWnd = FindWindow(vbNullString, "Winbond Wireless Utility")
+                    If WWU_hWnd.ToInt32 = 0 Then
                         ' The key number is Tag + 1, so it matches the tooltip slot of the icon.
-                        AccessKey(128, CInt(po.Tag) + 1, WinStartType.E_MINI)
+                        AccessKey(LLKHF_UP, CInt(po.Tag) + 1, WinStartType.E_MINI)
                     Else
                         ' RegisterWindowMessage returns the same ID in every process for the same
                         ' name. Sending it to &HFFFF (HWND_BROADCAST) lets the running utility
@@ -148,12 +144,12 @@ Public Class frmHotKeyMain
                         SendMessage(&HFFFF, uMsg, 0, &H203)
                     End If
                 ElseIf g_KeySet.m_CurrentLayer = 2 Then
-                    AccessKey(128, CInt(po.Tag) + 1, WinStartType.E_HIDDEN)
+                    AccessKey(LLKHF_UP, CInt(po.Tag) + 1, WinStartType.E_HIDDEN)
                 Else
-                    AccessKey(128, CInt(po.Tag) + 1, WinStartType.E_NORMAL)
+                    AccessKey(LLKHF_UP, CInt(po.Tag) + 1, WinStartType.E_NORMAL)
                 End If
             Else
-                AccessKey(128, CInt(po.Tag) + 1, WinStartType.E_NORMAL)
+                AccessKey(LLKHF_UP, CInt(po.Tag) + 1, WinStartType.E_NORMAL)
             End If
         End If
     End Sub
@@ -163,22 +159,22 @@ Public Class frmHotKeyMain
         po = CType(sender, PictureBox)
         If CInt(po.Tag) = 0 Then
             g_KeySet.m_CurrentLayer += 1
-            If g_KeySet.m_CurrentLayer > 3 Then
+            If g_KeySet.m_CurrentLayer > clsKetSet.MAX_LAYER Then
                 g_KeySet.m_CurrentLayer = 1
             End If
             ChangelayerIcon()
         Else
             If CInt(po.Tag) = 2 Then
                 If g_KeySet.m_CurrentLayer = 1 Then
-                    WWU_PID = FindWindow(vbNullString, "Winbond Wireless Utility")
-                    If WWU_PID.ToInt32 = 0 Then
-                        AccessKey(128, CInt(po.Tag) + 1, WinStartType.E_MINI)
+                    WWU_hWnd = FindWindow(vbNullString, "Winbond Wireless Utility")
+                    If WWU_hWnd.ToInt32 = 0 Then
+                        AccessKey(LLKHF_UP, CInt(po.Tag) + 1, WinStartType.E_MINI)
                     Else
                         Dim uMsg As Integer = RegisterWindowMessage("IconNotify")
                         SendMessage(&HFFFF, uMsg, 0, &H203)
                     End If
                 ElseIf g_KeySet.m_CurrentLayer = 2 Then
-                    AccessKey(128, CInt(po.Tag) + 1, WinStartType.E_HIDDEN)
+                    AccessKey(LLKHF_UP, CInt(po.Tag) + 1, WinStartType.E_HIDDEN)
                 ElseIf g_KeySet.m_CurrentLayer = 3 Then
                     ' WifiOpen starts as True in Load, so the first click in set 3 runs 0.exe. The
                     ' flag only follows these clicks, not the real radio state.
@@ -191,7 +187,7 @@ Public Class frmHotKeyMain
                     End If
                 End If
             Else
-                AccessKey(128, CInt(po.Tag) + 1, WinStartType.E_NORMAL)
+                AccessKey(LLKHF_UP, CInt(po.Tag) + 1, WinStartType.E_NORMAL)
             End If
         End If
     End Sub
@@ -212,7 +208,7 @@ Public Class frmHotKeyMain
                 g_PlayPath.Close()
                 ' Gives the registry write a short pause before the launched action reads Saction.
                 Threading.Thread.Sleep(250)
-                AccessKey(128, 6, WinStartType.E_NORMAL)
+                AccessKey(LLKHF_UP, 6, WinStartType.E_NORMAL)
             ElseIf g_iRSAction = 1 Then
                 strPlayPath = CType(g_PlayPath.GetValue("RSPath"), String)
                 ' A missing RSPath comes back as Nothing, which compares equal to vbNullString. In
@@ -220,18 +216,18 @@ Public Class frmHotKeyMain
                 If strPlayPath = vbNullString Then
                     g_iRSAction = 1
                     g_PlayPath.Close()
-                    AccessKey(128, 6, WinStartType.E_NORMAL)
+                    AccessKey(LLKHF_UP, 6, WinStartType.E_NORMAL)
                 Else
                     g_iRSAction = 0
                     g_PlayPath.SetValue("Saction", 10)
                     g_PlayPath.SetValue("RSgo", 0)
                     g_PlayPath.Close()
-                    AccessKey(128, 6, WinStartType.E_NORMAL)
+                    AccessKey(LLKHF_UP, 6, WinStartType.E_NORMAL)
                 End If
 
             End If
         Else
-            AccessKey(128, 6, WinStartType.E_NORMAL)
+            AccessKey(LLKHF_UP, 6, WinStartType.E_NORMAL)
         End If
 
     End Sub
@@ -239,7 +235,7 @@ Public Class frmHotKeyMain
     Private Sub picUPIcon1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         picUPIcon1.Click, picUPIcon2.Click
         ' Tag 0 runs key 8 (Up) and Tag 1 runs key 9 (Down), the tooltip slots of the two icons.
-        AccessKey(128, 8 + CInt(CType(sender, PictureBox).Tag), WinStartType.E_NORMAL)
+        AccessKey(LLKHF_UP, 8 + CInt(CType(sender, PictureBox).Tag), WinStartType.E_NORMAL)
     End Sub
 
     Private Sub picLRIcon1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
@@ -249,9 +245,9 @@ Public Class frmHotKeyMain
         ' Tag 0 runs key 7 and Tag 1 runs key 10, matching the tooltip slots of picLRIcon1 and
         ' picLRIcon2.
         If CInt(pictemp.Tag) = 0 Then
-            AccessKey(128, 7, WinStartType.E_NORMAL)
+            AccessKey(LLKHF_UP, 7, WinStartType.E_NORMAL)
         Else
-            AccessKey(128, 10, WinStartType.E_NORMAL)
+            AccessKey(LLKHF_UP, 10, WinStartType.E_NORMAL)
         End If
     End Sub
 End Class

@@ -33,7 +33,7 @@ Module modHotKey
     ''' The hook's flag for a key released. The panel's icons pass it too, as a click counts as
     ''' the key released.
     ''' </summary>
-    Private Const LLKHF_UP As Integer = &H80
+    Public Const LLKHF_UP As Integer = &H80
     Private Const KEYEVENTF_KEYUP As Integer = &H2
     ''' <summary>
     ''' The pad's ten keys arrive as F13 to F22, key 1 to key 10.
