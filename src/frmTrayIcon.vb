@@ -123,9 +123,7 @@ Public Class frmTrayIcon
         Me.ni_Rotation.Icon = m_RotateIcon
 
         g_objSound = New clsSound
-        ' This clears the first 10 entries, so g_KeyPressDown must hold at least 10 elements or
-        ' Array.Clear throws.
-        Array.Clear(g_KeyPressDown, 0, 10)
+        Array.Clear(g_KeyPressDown, 0, clsKetSet.MAX_KEY)
 
     End Sub
 

@@ -9,13 +9,12 @@ Module modSubMain
         Dim processlist As System.Diagnostics.Process()
         Dim cntprocess As Integer
 
-        Dim strModuleName As String = System.Diagnostics.Process.GetCurrentProcess.ProcessName
         processlist = System.Diagnostics.Process.GetProcesses()
         cntprocess = 0
         ' Every running copy is counted, this one included, so a count above one means another
         ' copy already runs and this one does not open the tray icon.
         For Each nprocess In processlist
-            If nprocess.ProcessName.ToString.Equals("QuickKey") Then
+            If nprocess.ProcessName.Equals("QuickKey") Then
                 cntprocess = cntprocess + 1
             End If
         Next
